@@ -1,6 +1,6 @@
 Imports ADODB
 Imports ADOX
-Imports System.Data.OleDb
+Imports OleDb
 Imports System.IO
 Imports Microsoft.Win32
 
@@ -30,11 +30,11 @@ Public Class Main
             ' this, doing so throws under a debugger.
             Control.CheckForIllegalCrossThreadCalls = False
             Dim settings As New SettingsFile
-            ' settings.xml is looked up relative to the current working directory, not
-            ' strStartupPath. When it is absent, CreateDB replaces any Library.mdb found there
-            ' with an empty library before the default settings are written.
-            If Not File.Exists("settings.xml") Then 'Create a new database if no settings are found
-                CreateDB("Library.mdb")
+            ' settings.xml is looked up in strStartupPath, where SettingsFile writes it. When it is
+            ' absent, CreateDB replaces any Library.mdb found there with an empty library before
+            ' the default settings are written.
+            If Not File.Exists(strStartupPath & "\settings.xml") Then 'Create a new database if no settings are found
+                CreateDB(strStartupPath & "\Library.mdb")
                 settings.WriteDefault() 'Calls the method to create default minimum settings
             End If
             Dim setarray(1) As String 'Generic string array
@@ -57,7 +57,7 @@ Public Class Main
             dgvMain.DataSource = bs
             ' Every column CreateDB defines except Title and Author starts hidden.
             dgvMain.Columns("Description").Visible = False
-            dgvMain.Columns("Cover").Visible = False
+            If dgvMain.Columns.Contains("Cover") Then dgvMain.Columns("Cover").Visible = False
             dgvMain.Columns("ISBN").Visible = False
             dgvMain.Columns("Year").Visible = False
             dgvMain.Columns("Category").Visible = False
@@ -373,7 +373,7 @@ Public Class Main
         Try
             Dim strISBN As String = txtISBN.Text
             Dim data As New ISBN
-            data.a = strISBN
+            data.ISBN = strISBN
             data.GetInfo()
             ' A cover is downloaded only when the current book has none, so an image the user
             ' chose is kept.

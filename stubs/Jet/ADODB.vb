@@ -1,0 +1,22 @@
+' Stand-in for ADODB, part of the Jet engine stand-in: a connection to a library file kept as an
+' SQLite database.
+Imports Mono.Data.Sqlite
+
+Namespace ADODB
+    Public Class Connection
+        Friend Sqlite As SqliteConnection
+
+        Public Sub Open(ByVal ConnectionString As String)
+            Sqlite = JetFile.Open(ConnectionString)
+        End Sub
+
+        Public Sub Execute(ByVal CommandText As String)
+            JetFile.Execute(Sqlite, CommandText)
+        End Sub
+
+        Public Sub Close()
+            Sqlite.Dispose()
+            Sqlite = Nothing
+        End Sub
+    End Class
+End Namespace
