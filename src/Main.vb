@@ -90,11 +90,14 @@ Public Class Main
             nudCost.DataBindings.Add("Text", bs, "Cost", True)
             cboStatus.DataBindings.Add("Text", bs, "Status")
             cboLocation.DataBindings.Add("Text", bs, "Location")
-            trbRating.DataBindings.Add("Value", bs, "Rating", True)
+            trbRating.DataBindings.Add("Value", bs, "Rating", True, DataSourceUpdateMode.OnValidation, 0)
             txtDescription.DataBindings.Add("Text", bs, "Description")
             cboCondition.DataBindings.Add("Text", bs, "Condition")
             nudCopies.DataBindings.Add("Text", bs, "Copies")
             lnkeBook.DataBindings.Add("Text", bs, "eBook")
+            ' A changed value goes to the row at once, as EndEdit does not collect the controls'
+            ' values on every host; a value that does not fit the column is not taken.
+            For Each b As Binding In bs.CurrencyManager.Bindings : b.FormattingEnabled = True : b.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged : Next
 
             'Set pictures on buttons
             picBrowse.Image = imgSmall.Images("add.png")
@@ -388,7 +391,8 @@ Public Class Main
                     Dim drv As DataRowView = bs.Current
                     Dim dr As Books.tblBooksRow = drv.Row
                     dr.Cover = My.Computer.FileSystem.ReadAllBytes(strStartupPath & "\cover.gif")
-                    bs.ResetCurrentItem()
+                    ' ResetBindings, as ResetCurrentItem does not redraw the controls on every host.
+                    bs.ResetBindings(False)
                 End If
             End If
             txtISBN.Text = strISBN
@@ -462,7 +466,8 @@ Public Class Main
                     picDelete.Enabled = False
                     ' Drops any half-finished edit on the current row before a new one is started.
                     bs.CancelEdit()
-                    bs.AddNew()
+                    ' The new row is made the current one, which AddNew does not do on every host.
+                    bs.Position = bs.IndexOf(bs.AddNew())
 
                     ' Each control is moved off its default and back again because assigning the
                     ' value a control already shows raises no change. This way every control
@@ -862,7 +867,7 @@ Public Class Main
                 ' The file bytes are stored unchanged; the change reaches the database only on
                 ' Save or Insert.
                 dr.Cover = My.Computer.FileSystem.ReadAllBytes(ofdCover.FileName)
-                bs.ResetCurrentItem()
+                bs.ResetBindings(False)
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)

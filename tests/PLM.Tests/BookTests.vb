@@ -1,0 +1,94 @@
+Public Class BookTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Program.Close()
+    End Sub
+
+    Private Shared Sub AddBook(ByVal main As PLM.Main, ByVal title As String, ByVal author As String)
+        Click(main.picAdd)
+        Run(Sub()
+                main.txtTitle.Text = title
+                main.txtAuthor.Text = author
+            End Sub)
+        Click(main.picAdd)
+    End Sub
+
+    <Fact>
+    Public Sub InsertedBookIsInTheFileAndInTheGridAfterARestart()
+        Dim main As PLM.Main = FirstStart()
+        Click(main.picAdd)
+        Run(Sub()
+                main.txtTitle.Text = "Dune"
+                main.txtAuthor.Text = "Frank Herbert"
+                main.cboPublisher.Text = "Ace"
+                main.txtYear.Text = "1965"
+                main.nudPages.Value = 412
+                main.nudCost.Value = 9.99D
+            End Sub)
+        Click(main.picAdd)
+        Assert.Equal("Books: 1", Run(Function() main.lblCount.Text))
+        Assert.Equal("Ace", Scalar("SELECT Publisher FROM tblBooks WHERE Title = 'Dune' AND Author = 'Frank Herbert'"))
+        Assert.Equal(412L, Scalar("SELECT Pages FROM tblBooks"))
+        Assert.Equal("Not Read", Scalar("SELECT Status FROM tblBooks"))
+
+        main = Start()
+        Assert.Equal("Books: 1", Run(Function() main.lblCount.Text))
+        Assert.Equal("Dune", Run(Function() main.dgvMain.Rows(0).Cells("Title").Value))
+        Assert.Equal("1965", Run(Function() main.txtYear.Text))
+    End Sub
+
+    <Fact>
+    Public Sub SecondBookWithTheSameTitleAndAuthorIsRefused()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert")
+        Click(main.picAdd)
+        Run(Sub()
+                main.txtTitle.Text = "Dune"
+                main.txtAuthor.Text = "Frank Herbert"
+            End Sub)
+        ClickToOpen(main.picAdd)
+        Assert.Contains("Dune", Answer())
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM tblBooks"))
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesAnEditCancelDropsANewBookDeleteRemovesOne()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert")
+        AddBook(main, "Emma", "Jane Austen")
+        Run(Sub() main.cboPublisher.Text = "Penguin")
+        Click(main.picSave)
+        Assert.Equal("Penguin", Scalar("SELECT Publisher FROM tblBooks WHERE Title = 'Emma'"))
+
+        Click(main.picAdd)
+        Run(Sub() main.txtTitle.Text = "Ulysses")
+        Click(main.picCancel)
+        Click(main.picSave)
+        Assert.Equal("Books: 2", Run(Function() main.lblCount.Text))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM tblBooks"))
+
+        Dim title As String = Run(Function() main.txtTitle.Text)
+        Click(main.picDelete)
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM tblBooks WHERE Title = '" & title & "'"))
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM tblBooks"))
+    End Sub
+
+    <Fact>
+    Public Sub CoverIsStoredOnSaveAndRemoveClearsIt()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert")
+        Dim image As String = Path.Combine(Folder, "picked.png")
+        Using picture As New System.Drawing.Bitmap(20, 30)
+            picture.Save(image, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Choose(main.ofdCover, image)
+        Click(main.picSave)
+        Assert.Equal(File.ReadAllBytes(image), Scalar("SELECT Cover FROM tblBooks"))
+        Assert.Equal(30, Run(Function() main.picCover.Image.Height))
+
+        Click(main.picRemove)
+        Click(main.picSave)
+        Assert.IsType(Of DBNull)(Scalar("SELECT Cover FROM tblBooks"))
+    End Sub
+End Class
