@@ -119,6 +119,19 @@ Public Module Program
     End Function
 
     ''' <summary>
+    ''' In the file dialog that a click opened, in the program's folder, types the name of a file
+    ''' there and presses its Open or Save button. It returns at once, as the program may then
+    ''' show a message. (A long path typed there makes Mono's text box scroll, which can hang.)
+    ''' </summary>
+    Public Sub Pick(ByVal fileName As String)
+        Dim dialog As Form = WaitFor("DialogForm")
+        Post(Sub()
+                 dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetFileName(fileName)
+                 dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Picks a file in a file dialog as its OK button does.
     ''' </summary>
     Public Sub Choose(ByVal dialog As FileDialog, ByVal fileName As String)
@@ -133,17 +146,14 @@ Public Module Program
     End Sub
 
     ''' <summary>
-    ''' Waits for a window of that type to open, other than the trial check's message box and the
-    ''' ones already answered.
+    ''' Waits for a window of that type to show, other than the trial check's message box and the
+    ''' message boxes already answered.
     ''' </summary>
     Public Function WaitFor(ByVal typeName As String, Optional ByVal seconds As Integer = 30) As Form
         Dim until As Date = Date.Now.AddSeconds(seconds)
         Do
             Dim found As Form = Run(Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible AndAlso Not seen.Contains(f) AndAlso Text(f) <> TrialMessage))
-            If found IsNot Nothing Then
-                seen.Add(found)
-                Return found
-            End If
+            If found IsNot Nothing Then Return found
             If Date.Now > until Then Throw New TimeoutException("No " & typeName & " window opened.")
             Thread.Sleep(100)
         Loop
@@ -154,6 +164,7 @@ Public Module Program
     ''' </summary>
     Public Function Answer(Optional ByVal seconds As Integer = 30) As String
         Dim box As Form = WaitFor("MessageBoxForm", seconds)
+        seen.Add(box)
         Dim message As String = Text(box)
         box.Invoke(Sub() box.DialogResult = DialogResult.OK)
         Return message

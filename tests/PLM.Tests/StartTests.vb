@@ -14,6 +14,9 @@ Public Class StartTests
         Assert.True(File.Exists(Path.Combine(Folder, "settings.xml")))
         Assert.Equal("Books: 0", Run(Function() main.lblCount.Text))
         Assert.True(Run(Function() main.Visible))
+        Assert.Equal(17L, Scalar("SELECT COUNT(*) FROM pragma_table_info('tblBooks')"))
+        Assert.Equal("Title,Author", Scalar("SELECT group_concat(name) FROM pragma_table_info('tblBooks') WHERE pk > 0"))
+        Assert.Equal("Title,Author", Scalar("SELECT group_concat(name) FROM pragma_table_info('tblBooks') WHERE ""notnull"""))
 
         Using cn As New SqliteConnection("Data Source=" & Path.Combine(Folder, "Library.mdb"))
             cn.Open()

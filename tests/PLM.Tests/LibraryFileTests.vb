@@ -1,0 +1,116 @@
+Imports System.Xml
+
+Public Class LibraryFileTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Program.Close()
+    End Sub
+
+    Private Shared Function Library(ByVal name As String) As String
+        Dim file As String = Path.Combine(Folder, name)
+        IO.File.Delete(file)
+        Return file
+    End Function
+
+    Private Shared Sub AddBook(ByVal main As PLM.Main, ByVal title As String)
+        Click(main.picAdd)
+        Run(Sub()
+                main.txtTitle.Text = title
+                main.txtAuthor.Text = "Author"
+            End Sub)
+        Click(main.picAdd)
+    End Sub
+
+    Private Shared Function SettingsDatabase() As String
+        Dim settings As New XmlDocument
+        settings.Load(Path.Combine(Folder, "settings.xml"))
+        Return settings.GetElementsByTagName("database")(0).InnerText
+    End Function
+
+    <Fact>
+    Public Sub NewLibraryOpensEmptyAndTheSettingsPointAtIt()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune")
+        Dim created As String = Library("New.mdb")
+        ClickToOpen(main.mnuNew)
+        Pick(created)
+        WaitUntil(Function() main.strDBLoc = created)
+        Assert.Equal(0, Run(Function() main.dgvMain.Rows.Count))
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM tblBooks", created))
+        Assert.Equal(created, SettingsDatabase())
+
+        main = Start()
+        AddBook(main, "Emma")
+        Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM tblBooks WHERE Title = 'Emma'", created))
+    End Sub
+
+    <Fact>
+    Public Sub OpenShowsAnotherLibraryAndRefusesAFileThatIsNotOne()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune")
+        Dim other As String = Library("Other.mdb")
+        IO.File.Copy(Path.Combine(Folder, "Library.mdb"), other)
+        main = FirstStart()
+        ClickToOpen(main.mnuOpen)
+        Pick(other)
+        WaitUntil(Function() main.dgvMain.Rows.Count = 1)
+        Assert.Equal("Dune", Run(Function() main.txtTitle.Text))
+        Assert.Equal(other, SettingsDatabase())
+
+        Dim notes As String = Library("notes.txt")
+        IO.File.WriteAllText(notes, "not a library")
+        ClickToOpen(main.mnuOpen)
+        Pick(notes)
+        Assert.StartsWith("You must open a valid database", Answer())
+    End Sub
+
+    <Fact>
+    Public Sub BackupCopiesTheOpenLibraryAndSaysSo()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune")
+        Dim backup As String = Library("Backup.mdb")
+        ClickToOpen(main.mnuBackup)
+        Pick(backup)
+        Assert.Equal("Backup completed successfully!", Answer())
+        Assert.Equal("Dune", Scalar("SELECT Title FROM tblBooks", backup))
+    End Sub
+
+    <Fact>
+    Public Sub CompactKeepsTheBooksAndLeavesNoTempFile()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune")
+        AddBook(main, "Emma")
+        ClickToOpen(main.mnuCompact)
+        Assert.Equal("Finished Compacting Database!", Answer())
+        WaitUntil(Function() Not File.Exists(Path.Combine(Folder, "Library.mdb.temp")))
+        Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM tblBooks"))
+    End Sub
+
+    <Fact>
+    Public Sub ConvertUpdatesAnOlderLibraryOnceAndRefusesASecondTime()
+        Dim main As PLM.Main = FirstStart()
+        Dim older As String = Library("Older.mdb")
+        Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & older)
+            cn.Open()
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("CREATE TABLE tblBooks (Title varchar(255) NOT NULL, Author varchar(255) NOT NULL, Publisher varchar(255), Year integer, Category varchar(255), Binding varchar(255), Pages integer, Cost currency, Status varchar(255), Rating integer, Borrowed varchar(255), ISBN varchar(255), Description memo, Cover image, PRIMARY KEY (Title, Author)); INSERT INTO tblBooks (Title, Author, Borrowed) VALUES ('Dune', 'Frank Herbert', 'Ann')", cn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        ClickToOpen(main.mnuConvertLibraryToolStripMenuItem)
+        Pick(older)
+        Assert.Equal("Database conversion completed successfully.", Answer())
+        Assert.Equal("Ann", Scalar("SELECT Location FROM tblBooks", older))
+        Assert.Equal("Browse", Scalar("SELECT eBook FROM tblBooks", older))
+        Assert.Equal(1L, Scalar("SELECT Copies FROM tblBooks", older))
+        Assert.IsType(Of DBNull)(Scalar("SELECT Condition FROM tblBooks", older))
+        ClickToOpen(main.mnuOpen)
+        Pick(older)
+        WaitUntil(Function() main.dgvMain.Rows.Count = 1)
+        Assert.Equal("Ann", Run(Function() main.cboLocation.Text))
+
+        ClickToOpen(main.mnuConvertLibraryToolStripMenuItem)
+        Pick(older)
+        Assert.Equal("Could not convert database. The database may have already been converted.", Answer())
+    End Sub
+End Class
