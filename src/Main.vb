@@ -743,6 +743,21 @@ Public Class Main
     End Sub
 
     ''' <summary>
+    '''     Drops the selection of a list whose text the current book has emptied.
+    ''' </summary>
+    Private Sub cboList_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPublisher.TextChanged, cboCategory.TextChanged, cboLocation.TextChanged
+        ' Mono keeps the old selection when the text is emptied, so choosing that entry again
+        ' would change nothing.
+        If sender.Text = "" Then sender.SelectedIndex = -1
+    End Sub
+
+    Private Sub cboList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPublisher.SelectedIndexChanged, cboCategory.SelectedIndexChanged, cboLocation.SelectedIndexChanged
+        ' Mono raises no TextChanged when the chosen entry is the text shown before it was
+        ' emptied, so the book would not get it.
+        If sender.SelectedIndex <> -1 Then sender.DataBindings("Text").WriteValue()
+    End Sub
+
+    ''' <summary>
     '''     Starts grabbing data for the entered ISBN.
     ''' </summary>
     ''' <remarks></remarks>
@@ -831,6 +846,10 @@ Public Class Main
             ' path.
             If lnkeBook.Text = "Browse" Then
                 ofdLocation.ShowDialog()
+            ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' Mono's Process.Start of a file that is not a program fails with "Access denied"
+                ' instead of handing it to xdg-open, so xdg-open is started here.
+                System.Diagnostics.Process.Start("xdg-open", """" & lnkeBook.Text & """")
             Else
                 System.Diagnostics.Process.Start(lnkeBook.Text)
             End If
@@ -1000,6 +1019,9 @@ Public Class Main
             ' expression. For example, O'Reilly becomes Publisher = ('O''Reilly').
             filter = cboFilter.Text.Replace("'", "''")
             command = cboFilterCat.Text
+            ' From the first book, as Mono leaves the grid and the fields unchanged when the filter
+            ' leaves fewer books than the current position.
+            bs.Position = 0
             Select Case command
                 Case "Publisher"
                     bs.Filter = "Publisher = ('" & filter & "')"
@@ -1256,6 +1278,7 @@ Public Class Main
         ' filter out.
         cboFilterCat.Text = "--- Filter Off ---"
         Dim strSearch As String = txtSearch.Text.Replace("'", "''")
+        bs.Position = 0 ' As in cboFilter_SelectedIndexChanged.
         ' With % on both sides the text may match anywhere in either field, so "ann" finds
         ' "Joanna". An empty box gives '%%', which matches every row, because Title and Author are
         ' key columns and never null.
