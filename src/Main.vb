@@ -1192,7 +1192,9 @@ Public Class Main
     ''' <remarks></remarks>
     Private Sub mnuContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContents.Click
         Try
-            Process.Start(strStartupPath & "\plm.htm")
+            ' Mono's Process.Start of a file fails as of a URL (see About), and xdg-open does not
+            ' see MONO_IOMAP, so xdg-open gets the path joined with "/".
+            Process.Start("xdg-open", Path.Combine(strStartupPath, "plm.htm"))
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -1317,7 +1319,7 @@ Public Class Main
     End Sub
 
     Private Sub BuyNowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BuyNowToolStripMenuItem.Click
-        Process.Start("http://www.lanlavel.org/overview.php")
+        Process.Start("xdg-open", "http://www.lanlavel.org/overview.php")
     End Sub
 
     Private Sub mnuBulk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBulk.Click
