@@ -128,7 +128,7 @@ Public Module Program
             End Sub)
     End Sub
 
-    Private Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+    Friend Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
@@ -159,7 +159,7 @@ Public Module Program
         Return message
     End Function
 
-    Private Function Text(ByVal form As Form) As String
+    Friend Function Text(ByVal form As Form) As String
         Dim field As FieldInfo = form.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return If(field Is Nothing, form.Text, CStr(field.GetValue(form)))
     End Function
