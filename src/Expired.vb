@@ -5,7 +5,7 @@ Public Class Expired
     End Sub
 
     Private Sub lblBuy_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblBuy.LinkClicked
-        ' Opens the purchase page through xdg-open, as in About.
-        System.Diagnostics.Process.Start("xdg-open", "http://www.bookshop.example/overview.htm")
+        ' Opens the purchase page through the shell's default browser.
+        Opener.Open("http://www.bookshop.example/overview.htm")
     End Sub
 End Class

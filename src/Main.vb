@@ -842,16 +842,12 @@ Public Class Main
     ''' <remarks></remarks>
     Private Sub lnkLocation_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkeBook.Click
         Try
-            ' "Browse" means no e-book file is set; any other text is handed to Process.Start as a
+            ' "Browse" means no e-book file is set; any other text is handed to Opener as a
             ' path.
             If lnkeBook.Text = "Browse" Then
                 ofdLocation.ShowDialog()
-            ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
-                ' Mono's Process.Start of a file that is not a program fails with "Access denied"
-                ' instead of handing it to xdg-open, so xdg-open is started here.
-                System.Diagnostics.Process.Start("xdg-open", """" & lnkeBook.Text & """")
             Else
-                System.Diagnostics.Process.Start(lnkeBook.Text)
+                Opener.Open(lnkeBook.Text)
             End If
 
         Catch ex As Exception
@@ -1214,9 +1210,8 @@ Public Class Main
     ''' <remarks></remarks>
     Private Sub mnuContents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContents.Click
         Try
-            ' Mono's Process.Start of a file fails as of a URL (see About), and xdg-open does not
-            ' see MONO_IOMAP, so xdg-open gets the path joined with "/".
-            Process.Start("xdg-open", Path.Combine(strStartupPath, "plm.htm"))
+            ' Joined by Path.Combine, as the opener does not see MONO_IOMAP.
+            Opener.Open(Path.Combine(strStartupPath, "plm.htm"))
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -1342,7 +1337,7 @@ Public Class Main
     End Sub
 
     Private Sub BuyNowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BuyNowToolStripMenuItem.Click
-        Process.Start("xdg-open", "http://www.lanlavel.org/overview.php")
+        Opener.Open("http://www.lanlavel.org/overview.php")
     End Sub
 
     Private Sub mnuBulk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBulk.Click
