@@ -13,6 +13,7 @@ Public Module Program
     Public Const TrialMessage As String = "Unable to verify the trial period."
     Private marshal As Control
     Private ReadOnly seen As New List(Of Form)
+    Private posted As Integer
 
     ''' <summary>
     ''' The program's folder: Application.StartupPath, the runner's folder, as in every thread's
@@ -51,7 +52,14 @@ Public Module Program
     ''' Starts an action that opens a modal window, without waiting for it to end.
     ''' </summary>
     Public Sub Post(ByVal action As Action)
-        Run(Sub() marshal.BeginInvoke(action))
+        Interlocked.Increment(posted)
+        Run(Sub() marshal.BeginInvoke(New Action(Sub()
+                                                     Try
+                                                         action()
+                                                     Finally
+                                                         Interlocked.Decrement(posted)
+                                                     End Try
+                                                 End Sub)))
     End Sub
 
     ''' <summary>
@@ -66,15 +74,23 @@ Public Module Program
     End Function
 
     ''' <summary>
-    ''' Opens the default Main as the program does (My.Forms.Main) and waits for its load.
+    ''' Opens the default Main as the program does (My.Forms.Main) and waits for its load and for
+    ''' the trial check's message box, which disables the windows open before it.
     ''' </summary>
     Public Function Start() As PLM.Main
         Close()
-        Return Run(Function()
-                       Dim form As PLM.Main = PLM.My.MyProject.Forms.Main
-                       form.Show()
-                       Return form
-                   End Function)
+        Dim shown As Integer = Run(AddressOf TrialBoxes)
+        Dim main As PLM.Main = Run(Function()
+                                       Dim form As PLM.Main = PLM.My.MyProject.Forms.Main
+                                       form.Show()
+                                       Return form
+                                   End Function)
+        WaitUntil(Function() TrialBoxes() > shown)
+        Return main
+    End Function
+
+    Private Function TrialBoxes() As Integer
+        Return Application.OpenForms.Cast(Of Form).Count(Function(f) Text(f) = TrialMessage)
     End Function
 
     ''' <summary>
@@ -100,9 +116,11 @@ Public Module Program
     End Sub
 
     ''' <summary>
-    ''' A click that opens a modal window: it returns without waiting for the window to close.
+    ''' A click that opens a modal window: it returns without waiting for the window to close. It
+    ''' waits first until the windows opened by the clicks before have closed, as a user does.
     ''' </summary>
     Public Sub ClickToOpen(ByVal target As Object)
+        WaitUntil(Function() posted = 0)
         Post(Sub() Raise(target, "OnClick", EventArgs.Empty))
     End Sub
 
@@ -120,15 +138,27 @@ Public Module Program
 
     ''' <summary>
     ''' In the file dialog that a click opened, in the program's folder, types the name of a file
-    ''' there and presses its Open or Save button. It returns at once, as the program may then
-    ''' show a message. (A long path typed there makes Mono's text box scroll, which can hang.)
+    ''' there and presses its Open or Save button. It returns once the dialog has closed or the
+    ''' program shows a message. (A long path typed there makes Mono's text box scroll, which can
+    ''' hang; and a name typed while the dialog still fills its list can be lost, so it is typed
+    ''' again while the dialog waits.)
     ''' </summary>
     Public Sub Pick(ByVal fileName As String)
         Dim dialog As Form = WaitFor("DialogForm")
-        Post(Sub()
-                 dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetFileName(fileName)
-                 dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-             End Sub)
+        Dim done As Func(Of Boolean) = Function() Not dialog.Visible OrElse Application.OpenForms.Cast(Of Form).Any(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso Not seen.Contains(f) AndAlso Text(f) <> TrialMessage)
+        For tries As Integer = 1 To 10
+            Post(Sub()
+                     If done() Then Return
+                     dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetFileName(fileName)
+                     dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                 End Sub)
+            Dim until As Date = Date.Now.AddSeconds(2)
+            While Date.Now < until
+                If Run(done) Then Return
+                Thread.Sleep(100)
+            End While
+        Next
+        Throw New TimeoutException("The file dialog did not take the name.")
     End Sub
 
     ''' <summary>

@@ -43,10 +43,6 @@ Public Class ProgramTests
         Return File.ReadAllLines(Log)
     End Function
 
-    Private Shared Function TrialBoxes() As Integer
-        Return Application.OpenForms.Cast(Of Form).Count(Function(f) Text(f) = TrialMessage)
-    End Function
-
     Private Shared Function Xdotool(ByVal args As String, ByVal display As String) As String()
         Dim info As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         info.EnvironmentVariables("DISPLAY") = display
@@ -126,11 +122,9 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub AboutHandsItsLinksToTheOpenerAndOkClosesItAsBuyNowHandsItsPage()
-        Dim shown As Integer = Run(AddressOf TrialBoxes)
         Dim main As PLM.Main = FirstStart()
         ' The trial box disables the window, and a top-level menu item then ignores clicks; a user
         ' clicks Buy Now in an enabled window.
-        WaitUntil(Function() TrialBoxes() > shown)
         Run(Sub() main.Enabled = True)
         Click(main.BuyNowToolStripMenuItem)
         ClickToOpen(main.mnuAbout)
@@ -161,9 +155,8 @@ Public Class ProgramTests
     ''' </summary>
     <Fact>
     Public Sub TrialCheckShowsItsMessageThenExpiredAndEndsTheProgramAsExitDoes()
-        Dim shown As Integer = Run(AddressOf TrialBoxes)
+        ' Each start waits for the trial check's message box.
         FirstStart()
-        WaitUntil(Function() TrialBoxes() > shown)
 
         Using x As Process = Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             Dim display As String = ":" & x.StandardOutput.ReadLine()
