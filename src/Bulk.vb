@@ -15,7 +15,9 @@ Public Class Bulk
     ''' </summary>
     Private Sub bgwBulk_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwBulk.DoWork
         Try
-            Dim ISBNs() As Object = Split(txtISBNs.Text, vbNewLine)
+            ' Lines typed with Enter come back joined by vbLf alone under Mono, so any vbCr is
+            ' dropped and the text split on vbLf.
+            Dim ISBNs() As Object = Split(Replace(txtISBNs.Text, vbCr, ""), vbLf)
 
             Dim i As Integer
 
