@@ -386,55 +386,61 @@ Public Class Main
                     ' The image goes through cover.gif in the startup folder, which each lookup
                     ' overwrites.
                     c.DownloadFile(data.Image, strStartupPath & "\cover.gif")
-                    ' Needs a current row. Without one this throws, and the Catch shows the
-                    ' message that suggests clicking Add first.
-                    Dim drv As DataRowView = bs.Current
-                    Dim dr As Books.tblBooksRow = drv.Row
-                    dr.Cover = My.Computer.FileSystem.ReadAllBytes(strStartupPath & "\cover.gif")
-                    ' ResetBindings, as ResetCurrentItem does not redraw the controls on every host.
-                    bs.ResetBindings(False)
+                    ' The row and the controls are changed on the window's thread: under Mono,
+                    ' controls changed from this thread were seen to break the window's painting.
+                    Me.Invoke(New MethodInvoker(Sub()
+                        ' Needs a current row. Without one this throws, and the Catch shows the
+                        ' message that suggests clicking Add first.
+                        Dim drv As DataRowView = bs.Current
+                        Dim dr As Books.tblBooksRow = drv.Row
+                        dr.Cover = My.Computer.FileSystem.ReadAllBytes(strStartupPath & "\cover.gif")
+                        ' ResetBindings, as ResetCurrentItem does not redraw the controls on every host.
+                        bs.ResetBindings(False)
+                    End Sub))
                 End If
             End If
-            txtISBN.Text = strISBN
-            ' Title and Author are only filled when empty, since they form the key; the other
-            ' fields below are always overwritten.
-            If txtTitle.Text = "" Then
-                txtTitle.Text = data.Title
-            End If
-            If txtAuthor.Text = "" Then
-                txtAuthor.Text = data.Author
-            End If
-            txtDescription.Text = data.Description
-            nudCost.Text = data.Price
-            ' A new publisher is added to both lists here but not saved to settings.
-            If data.Publisher <> "" Then
-                If cboPublisher.Items.IndexOf(data.Publisher) = -1 Then
-                    cboPublisher.Items.Add(data.Publisher)
-                    cboFilter.Items.Add(data.Publisher)
+            Me.Invoke(New MethodInvoker(Sub()
+                txtISBN.Text = strISBN
+                ' Title and Author are only filled when empty, since they form the key; the other
+                ' fields below are always overwritten.
+                If txtTitle.Text = "" Then
+                    txtTitle.Text = data.Title
                 End If
-                cboPublisher.Text = data.Publisher
-            End If
-            txtYear.Text = data.Year
-            nudPages.Text = data.Pages
-            If data.Binding <> "" Then
-                If cboBinding.Items.IndexOf(data.Binding) = -1 Then
-                    cboBinding.Text = data.Binding
-                Else
-                    cboBinding.Text = ""
-                    cboBinding.SelectedText = data.Binding
+                If txtAuthor.Text = "" Then
+                    txtAuthor.Text = data.Author
                 End If
-            End If
-            bgw.Dispose()
-            ' Same bounce as in the Add handler, so that Copies registers a change to 1 after the
-            ' lookup fills the other fields.
-            nudCopies.Value = 2
-            nudCopies.Value = 1
+                txtDescription.Text = data.Description
+                nudCost.Text = data.Price
+                ' A new publisher is added to both lists here but not saved to settings.
+                If data.Publisher <> "" Then
+                    If cboPublisher.Items.IndexOf(data.Publisher) = -1 Then
+                        cboPublisher.Items.Add(data.Publisher)
+                        cboFilter.Items.Add(data.Publisher)
+                    End If
+                    cboPublisher.Text = data.Publisher
+                End If
+                txtYear.Text = data.Year
+                nudPages.Text = data.Pages
+                If data.Binding <> "" Then
+                    If cboBinding.Items.IndexOf(data.Binding) = -1 Then
+                        cboBinding.Text = data.Binding
+                    Else
+                        cboBinding.Text = ""
+                        cboBinding.SelectedText = data.Binding
+                    End If
+                End If
+                bgw.Dispose()
+                ' Same bounce as in the Add handler, so that Copies registers a change to 1 after the
+                ' lookup fills the other fields.
+                nudCopies.Value = 2
+                nudCopies.Value = 1
+            End Sub))
         Catch ex As Exception
             MsgBox("Could not retrieve information. Possible reasons for this: 1. This ISBN number is not listed, 2. The internet connection is down or interrupted by a firewall, 3. You did not click on the add button before searching by ISBN.")
             Exit Sub
         Finally
             ' Runs even after the Exit Sub in the Catch, so the wait label never stays visible.
-            lblWait.Visible = False
+            Me.Invoke(New MethodInvoker(Sub() lblWait.Visible = False))
         End Try
     End Sub
 
