@@ -5,15 +5,6 @@ Public Class BookTests
         Program.Close()
     End Sub
 
-    Private Shared Sub AddBook(ByVal main As PLM.Main, ByVal title As String, ByVal author As String)
-        Click(main.picAdd)
-        Run(Sub()
-                main.txtTitle.Text = title
-                main.txtAuthor.Text = author
-            End Sub)
-        Click(main.picAdd)
-    End Sub
-
     <Fact>
     Public Sub InsertedBookIsInTheFileAndInTheGridAfterARestart()
         Dim main As PLM.Main = FirstStart()

@@ -50,23 +50,6 @@ Public Class IsbnTests
     End Sub
 
     ''' <summary>
-    ''' Waits until the trial checks of all starts so far have shown their message boxes. Each box
-    ''' holds a pool thread for good, so later checks wait for the pool to grow, and a box that
-    ''' comes late disables the window then open, which then refuses Close.
-    ''' </summary>
-    Private Shared Sub SettleTrialChecks(ByVal main As PLM.Main)
-        Dim reached As New Threading.ManualResetEvent(False)
-        Threading.ThreadPool.QueueUserWorkItem(Sub(state) reached.Set())
-        reached.WaitOne()
-        WaitUntil(Function() Not main.Enabled)
-        Dim count As Integer
-        Do
-            count = Run(Function() Application.OpenForms.Count)
-            Threading.Thread.Sleep(500)
-        Loop Until Run(Function() Application.OpenForms.Count) = count
-    End Sub
-
-    ''' <summary>
     ''' A mouse click on a button, which takes the focus first. (Mono's one caret, left in a text
     ''' box, was seen to crash the run when other threads' boxes repaint as the window closes.)
     ''' </summary>
@@ -142,7 +125,6 @@ Public Class IsbnTests
     <Fact>
     Public Sub BulkAddsEachTypedIsbnAndABadLineStopsTheRun()
         Dim main As PLM.Main = FirstStart()
-        SettleTrialChecks(main)
         ClickToOpen(main.mnuBulk)
         Dim bulk As PLM.Bulk = WaitFor("Bulk")
         ' Lines typed with Enter come back joined by vbLf.

@@ -13,15 +13,6 @@ Public Class LibraryFileTests
         Return file
     End Function
 
-    Private Shared Sub AddBook(ByVal main As PLM.Main, ByVal title As String)
-        Click(main.picAdd)
-        Run(Sub()
-                main.txtTitle.Text = title
-                main.txtAuthor.Text = "Author"
-            End Sub)
-        Click(main.picAdd)
-    End Sub
-
     Private Shared Function SettingsDatabase() As String
         Dim settings As New XmlDocument
         settings.Load(Path.Combine(Folder, "settings.xml"))
@@ -31,7 +22,7 @@ Public Class LibraryFileTests
     <Fact>
     Public Sub NewLibraryOpensEmptyAndTheSettingsPointAtIt()
         Dim main As PLM.Main = FirstStart()
-        AddBook(main, "Dune")
+        AddBook(main, "Dune", "Author")
         Dim created As String = Library("New.mdb")
         ClickToOpen(main.mnuNew)
         Pick(created)
@@ -41,14 +32,14 @@ Public Class LibraryFileTests
         Assert.Equal(created, SettingsDatabase())
 
         main = Start()
-        AddBook(main, "Emma")
+        AddBook(main, "Emma", "Author")
         Assert.Equal(1L, Scalar("SELECT COUNT(*) FROM tblBooks WHERE Title = 'Emma'", created))
     End Sub
 
     <Fact>
     Public Sub OpenShowsAnotherLibraryAndRefusesAFileThatIsNotOne()
         Dim main As PLM.Main = FirstStart()
-        AddBook(main, "Dune")
+        AddBook(main, "Dune", "Author")
         Dim other As String = Library("Other.mdb")
         IO.File.Copy(Path.Combine(Folder, "Library.mdb"), other)
         main = FirstStart()
@@ -68,7 +59,7 @@ Public Class LibraryFileTests
     <Fact>
     Public Sub BackupCopiesTheOpenLibraryAndSaysSo()
         Dim main As PLM.Main = FirstStart()
-        AddBook(main, "Dune")
+        AddBook(main, "Dune", "Author")
         Dim backup As String = Library("Backup.mdb")
         ClickToOpen(main.mnuBackup)
         Pick(backup)
@@ -79,8 +70,8 @@ Public Class LibraryFileTests
     <Fact>
     Public Sub CompactKeepsTheBooksAndLeavesNoTempFile()
         Dim main As PLM.Main = FirstStart()
-        AddBook(main, "Dune")
-        AddBook(main, "Emma")
+        AddBook(main, "Dune", "Author")
+        AddBook(main, "Emma", "Author")
         ClickToOpen(main.mnuCompact)
         Assert.Equal("Finished Compacting Database!", Answer())
         WaitUntil(Function() Not File.Exists(Path.Combine(Folder, "Library.mdb.temp")))

@@ -5,19 +5,6 @@ Public Class ListTests
         Program.Close()
     End Sub
 
-    ''' <summary>
-    ''' Add, fill in the title and author and whatever else, Insert.
-    ''' </summary>
-    Friend Shared Sub AddBook(ByVal main As PLM.Main, ByVal title As String, ByVal author As String, Optional ByVal more As Action = Nothing)
-        Click(main.picAdd)
-        Run(Sub()
-                main.txtTitle.Text = title
-                main.txtAuthor.Text = author
-                If more IsNot Nothing Then more()
-            End Sub)
-        Click(main.picAdd)
-    End Sub
-
     Private Shared Function Items(ByVal box As ComboBox) As String()
         Return Run(Function() box.Items.Cast(Of String).ToArray())
     End Function
@@ -133,7 +120,11 @@ Public Class ListTests
         AddBook(main, "Dune", "Frank Herbert")
         ClickToOpen(main.lnkeBook)
         Dim dialog As Form = WaitFor("DialogForm")
-        dialog.Invoke(Sub() dialog.DialogResult = DialogResult.Cancel)
+        dialog.Invoke(Sub()
+                          Dim cancel As Button = dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Cancel")
+                          cancel.Focus()
+                          cancel.PerformClick()
+                      End Sub)
 
         Dim book As String = Path.Combine(Folder, "Dune's copy.epub")
         File.WriteAllText(book, "")

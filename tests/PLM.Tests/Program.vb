@@ -86,6 +86,11 @@ Public Module Program
                                        Return form
                                    End Function)
         WaitUntil(Function() TrialBoxes() > shown)
+        ' The box stays open, out of the way: boxes that repaint from their own threads whenever a
+        ' window passes over them were seen to crash Mono's drawing.
+        For Each box As Form In Run(Function() Application.OpenForms.Cast(Of Form).Where(Function(f) Text(f) = TrialMessage AndAlso f.Left >= 0).ToArray())
+            box.Invoke(Sub() box.Location = New Drawing.Point(-2000, -2000))
+        Next
         Return main
     End Function
 
@@ -106,6 +111,19 @@ Public Module Program
                 Raise(form, "OnFormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
                 form.Dispose()
             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Add, fill in the title and author and whatever else, Insert.
+    ''' </summary>
+    Public Sub AddBook(ByVal main As PLM.Main, ByVal title As String, ByVal author As String, Optional ByVal more As Action = Nothing)
+        Click(main.picAdd)
+        Run(Sub()
+                main.txtTitle.Text = title
+                main.txtAuthor.Text = author
+                If more IsNot Nothing Then more()
+            End Sub)
+        Click(main.picAdd)
     End Sub
 
     ''' <summary>
@@ -149,8 +167,12 @@ Public Module Program
         For tries As Integer = 1 To 10
             Post(Sub()
                      If done() Then Return
+                     Dim button As Button = dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
                      dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetFileName(fileName)
-                     dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                     ' A mouse click takes the focus, and Mono's one caret with it, off the text box:
+                     ' a caret left in a dialog that goes was seen to crash the next paint.
+                     button.Focus()
+                     button.PerformClick()
                  End Sub)
             Dim until As Date = Date.Now.AddSeconds(2)
             While Date.Now < until

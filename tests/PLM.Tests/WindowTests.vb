@@ -8,17 +8,17 @@ Public Class WindowTests
     <Fact>
     Public Sub StatisticsShowTheLibrarysFiguresAndClose()
         Dim main As PLM.Main = FirstStart()
-        ListTests.AddBook(main, "Dune", "Frank Herbert", Sub()
+        AddBook(main, "Dune", "Frank Herbert", Sub()
                                                              main.nudCopies.Value = 2
                                                              main.nudPages.Value = 412
                                                              main.nudCost.Value = 9.99D
                                                              main.cboStatus.SelectedItem = "Finished"
                                                          End Sub)
-        ListTests.AddBook(main, "Emma", "Jane Austen", Sub()
+        AddBook(main, "Emma", "Jane Austen", Sub()
                                                            main.nudPages.Value = 300
                                                            main.nudCost.Value = 5.5D
                                                        End Sub)
-        ListTests.AddBook(main, "Ulysses", "James Joyce", Sub() main.cboStatus.SelectedItem = "Read Again")
+        AddBook(main, "Ulysses", "James Joyce", Sub() main.cboStatus.SelectedItem = "Read Again")
 
         ClickToOpen(main.mnuStatistics)
         Dim stats As PLM.Stats = DirectCast(WaitFor("Stats"), PLM.Stats)
