@@ -155,11 +155,11 @@ Public Module Program
     End Function
 
     ''' <summary>
-    ''' In the file dialog that a click opened, in the program's folder, types the name of a file
-    ''' there and presses its Open or Save button. It returns once the dialog has closed or the
-    ''' program shows a message. (A long path typed there makes Mono's text box scroll, which can
-    ''' hang; and a name typed while the dialog still fills its list can be lost, so it is typed
-    ''' again while the dialog waits.)
+    ''' In the file dialog that a click opened, types the path and presses its Open or Save button.
+    ''' It returns once the dialog has closed or the program shows a message. (Mono's dialog lists
+    ''' the paths picked before, kept in ~/.mono/mwf_config, and typing one of them selects it,
+    ''' which was seen to hang its text box, so the list is emptied first; a name typed while the
+    ''' dialog still fills its list can be lost, so it is typed again while the dialog waits.)
     ''' </summary>
     Public Sub Pick(ByVal fileName As String)
         Dim dialog As Form = WaitFor("DialogForm")
@@ -168,7 +168,9 @@ Public Module Program
             Post(Sub()
                      If done() Then Return
                      Dim button As Button = dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
-                     dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.GetFileName(fileName)
+                     Dim name As ComboBox = dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                     name.Items.Clear()
+                     name.Text = fileName
                      ' A mouse click takes the focus, and Mono's one caret with it, off the text box:
                      ' a caret left in a dialog that goes was seen to crash the next paint.
                      button.Focus()
