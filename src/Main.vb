@@ -85,9 +85,9 @@ Public Class Main
             cboCategory.DataBindings.Add("Text", bs, "Category")
             cboBinding.DataBindings.Add("Text", bs, "Binding")
             ' Pages, Cost and Rating bind with formatting on, so values convert between the
-            ' control and the column's numeric type.
-            nudPages.DataBindings.Add("Text", bs, "Pages", True)
-            nudCost.DataBindings.Add("Text", bs, "Cost", True)
+            ' control and the column's numeric type, and show 0 for a book without one.
+            nudPages.DataBindings.Add("Text", bs, "Pages", True, DataSourceUpdateMode.OnValidation, 0)
+            nudCost.DataBindings.Add("Text", bs, "Cost", True, DataSourceUpdateMode.OnValidation, 0)
             cboStatus.DataBindings.Add("Text", bs, "Status")
             cboLocation.DataBindings.Add("Text", bs, "Location")
             trbRating.DataBindings.Add("Value", bs, "Rating", True, DataSourceUpdateMode.OnValidation, 0)
@@ -96,8 +96,17 @@ Public Class Main
             nudCopies.DataBindings.Add("Text", bs, "Copies")
             lnkeBook.DataBindings.Add("Text", bs, "eBook")
             ' A changed value goes to the row at once, as EndEdit does not collect the controls'
-            ' values on every host; a value that does not fit the column is not taken.
-            For Each b As Binding In bs.CurrencyManager.Bindings : b.FormattingEnabled = True : b.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged : Next
+            ' values on every host; a value that does not fit the column is not taken. A value put
+            ' into a control to show a book is not written back, and the book is put in edit before
+            ' a change, so that CancelEdit undoes it.
+            For Each b As Binding In bs.CurrencyManager.Bindings
+                b.FormattingEnabled = True : b.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+                AddHandler b.Format, Sub(s, ev) s.DataSourceUpdateMode = DataSourceUpdateMode.Never
+                AddHandler b.BindingComplete, Sub(s, ev) s.DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+                AddHandler b.Parse, Sub() bs.Current.BeginEdit()
+            Next
+            ' A book without a cover shows none, as a null is not put into the picture on every host.
+            AddHandler picCover.DataBindings("Image").Format, Sub(s, ev) If IsDBNull(ev.Value) Then picCover.Image = Nothing
 
             'Set pictures on buttons
             picBrowse.Image = imgSmall.Images("add.png")
@@ -499,6 +508,8 @@ Public Class Main
                     ' is not sent by UpdateDB.
                     bs.EndEdit()
                     UpdateDB(strDBLoc)
+                    ' Redraws the grid, which shows a committed new book twice on some hosts.
+                    bs.ResetBindings(False)
                     picAdd.Tag = "Add"
                     lblAdd.Text = "Add"
                     lblAdd.Location = New Point(590, 192)
@@ -580,10 +591,10 @@ Public Class Main
         Try
             Dim drv As DataRowView = bs.Current
             Dim dr As Books.tblBooksRow = drv.Row
-            ' The cover becomes null in the row, and ResetCurrentItem makes the bound controls
+            ' The cover becomes null in the row, and ResetBindings makes the bound controls
             ' re-read it. The database changes only on Save or Insert.
             dr.SetCoverNull()
-            bs.ResetCurrentItem()
+            bs.ResetBindings(False)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
