@@ -66,6 +66,25 @@ Public Class BookTests
     End Sub
 
     <Fact>
+    Public Sub CancelUndoesAnEditOfASavedBookAndTheGridShowsEachBookOnce()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert")
+        AddBook(main, "Emma", "Jane Austen", Sub() main.txtYear.Text = "1815")
+        AddBook(main, "Ulysses", "James Joyce")
+        Assert.Equal(3, Run(Function() main.dgvMain.Rows.Count))
+
+        Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(1).Cells("Title"))
+        Run(Sub()
+                main.txtYear.Text = "1999"
+                main.cboStatus.SelectedItem = "Finished"
+            End Sub)
+        Click(main.picCancel)
+        Assert.Equal("1815|Not Read", Run(Function() main.txtYear.Text & "|" & main.cboStatus.Text))
+        Click(main.picSave)
+        Assert.Equal("1815|Not Read", Scalar("SELECT Year || '|' || Status FROM tblBooks WHERE Title = 'Emma'"))
+    End Sub
+
+    <Fact>
     Public Sub CoverIsStoredOnSaveAndRemoveClearsIt()
         Dim main As PLM.Main = FirstStart()
         AddBook(main, "Dune", "Frank Herbert")
@@ -77,8 +96,13 @@ Public Class BookTests
         Click(main.picSave)
         Assert.Equal(File.ReadAllBytes(image), Scalar("SELECT Cover FROM tblBooks"))
         Assert.Equal(30, Run(Function() main.picCover.Image.Height))
+        Click(main.picAdd)
+        Assert.Null(Run(Function() main.picCover.Image))
+        Click(main.picCancel)
+        Assert.Equal(30, Run(Function() main.picCover.Image.Height))
 
         Click(main.picRemove)
+        Assert.Null(Run(Function() main.picCover.Image))
         Click(main.picSave)
         Assert.IsType(Of DBNull)(Scalar("SELECT Cover FROM tblBooks"))
     End Sub

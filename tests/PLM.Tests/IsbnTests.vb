@@ -83,6 +83,12 @@ Public Class IsbnTests
         Assert.Equal("Harbour Press|1987|312|24.95|Hardcover", Scalar("SELECT Publisher || '|' || Year || '|' || Pages || '|' || Cost || '|' || Binding FROM tblBooks"))
         Assert.NotNull(Scalar("SELECT Description FROM tblBooks"))
         Assert.Equal(File.ReadAllBytes(Path.Combine(Folder, "blank.gif")), Scalar("SELECT Cover FROM tblBooks"))
+
+        ' The next new book shows no cover, so it gets its own.
+        Click(main.picAdd)
+        Fetch(main, "1904123775")
+        Click(main.picAdd)
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Folder, "blank.gif")), Scalar("SELECT Cover FROM tblBooks WHERE ISBN = '1904123775'"))
     End Sub
 
     <Fact>

@@ -81,10 +81,14 @@ Public Class LibraryFileTests
     <Fact>
     Public Sub ConvertUpdatesAnOlderLibraryOnceAndRefusesASecondTime()
         Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert", Sub()
+                                                   main.nudPages.Value = 412
+                                                   main.nudCost.Value = 5.25D
+                                               End Sub)
         Dim older As String = Library("Older.mdb")
         Using cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & older)
             cn.Open()
-            Using cmd As New Mono.Data.Sqlite.SqliteCommand("CREATE TABLE tblBooks (Title varchar(255) NOT NULL, Author varchar(255) NOT NULL, Publisher varchar(255), Year integer, Category varchar(255), Binding varchar(255), Pages integer, Cost currency, Status varchar(255), Rating integer, Borrowed varchar(255), ISBN varchar(255), Description memo, Cover image, PRIMARY KEY (Title, Author)); INSERT INTO tblBooks (Title, Author, Borrowed) VALUES ('Dune', 'Frank Herbert', 'Ann')", cn)
+            Using cmd As New Mono.Data.Sqlite.SqliteCommand("CREATE TABLE tblBooks (Title varchar(255) NOT NULL, Author varchar(255) NOT NULL, Publisher varchar(255), Year integer, Category varchar(255), Binding varchar(255), Pages integer, Cost currency, Status varchar(255), Rating integer, Borrowed varchar(255), ISBN varchar(255), Description memo, Cover image, PRIMARY KEY (Title, Author)); INSERT INTO tblBooks (Title, Author, Borrowed) VALUES ('Dune', 'Frank Herbert', 'Ann'), ('Emma', 'Jane Austen', NULL)", cn)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
@@ -97,8 +101,14 @@ Public Class LibraryFileTests
         Assert.IsType(Of DBNull)(Scalar("SELECT Condition FROM tblBooks", older))
         ClickToOpen(main.mnuOpen)
         Pick(older)
-        WaitUntil(Function() main.dgvMain.Rows.Count = 1)
+        WaitUntil(Function() main.dgvMain.Rows.Count = 2)
         Assert.Equal("Ann", Run(Function() main.cboLocation.Text))
+        ' Moving through books without a cost or pages, and saving, gives them none.
+        Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(1).Cells("Title"))
+        Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(0).Cells("Title"))
+        Assert.Equal(0D, Run(Function() main.nudCost.Value + main.nudPages.Value))
+        Click(main.picSave)
+        Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM tblBooks WHERE Cost IS NOT NULL OR Pages IS NOT NULL", older))
 
         ClickToOpen(main.mnuConvertLibraryToolStripMenuItem)
         Pick(older)
