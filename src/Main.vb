@@ -547,8 +547,10 @@ Public Class Main
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picCancel.Click
         Try
             ' During an insert this discards the row created by AddNew. Afterwards the buttons are
-            ' restored to the Add state.
+            ' restored to the Add state. ResetBindings redraws the grid, which keeps showing the
+            ' cancelled values on some hosts.
             bs.CancelEdit()
+            bs.ResetBindings(False)
 
             If picAdd.Tag = "Insert" Then
                 lblAdd.Text = "Add"

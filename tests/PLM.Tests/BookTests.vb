@@ -73,13 +73,17 @@ Public Class BookTests
         AddBook(main, "Ulysses", "James Joyce")
         Assert.Equal(3, Run(Function() main.dgvMain.Rows.Count))
 
+        Dim shown As String = Nothing
+        Run(Sub() AddHandler main.dgvMain.CellPainting, Sub(s, ev) If ev.RowIndex = 1 AndAlso ev.ColumnIndex = main.dgvMain.Columns("Status").Index Then shown = ev.FormattedValue)
         Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(1).Cells("Title"))
         Run(Sub()
                 main.txtYear.Text = "1999"
                 main.cboStatus.SelectedItem = "Finished"
             End Sub)
+        WaitUntil(Function() shown = "Finished")
         Click(main.picCancel)
         Assert.Equal("1815|Not Read", Run(Function() main.txtYear.Text & "|" & main.cboStatus.Text))
+        WaitUntil(Function() shown = "Not Read", 5)
         Click(main.picSave)
         Assert.Equal("1815|Not Read", Scalar("SELECT Year || '|' || Status FROM tblBooks WHERE Title = 'Emma'"))
     End Sub
