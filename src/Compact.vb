@@ -17,7 +17,7 @@ Module Compact
             FileCopy(strDBFile, strDBFile & ".temp")
             File.Delete(strDBFile)
 
-            ' If compaction fails here, the .temp file is the only remaining copy.
+            ' If compaction fails here, the Catch puts the .temp copy back at the library's path.
             JET.CompactDatabase("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBFile & ".temp", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBFile & ";Jet OLEDB:Engine Type=5")
             MsgBox("Finished Compacting Database!")
 
@@ -28,6 +28,9 @@ Module Compact
             End If
 
         Catch ex As Exception
+            If File.Exists(strDBFile & ".temp") And Not File.Exists(strDBFile) Then
+                File.Move(strDBFile & ".temp", strDBFile)
+            End If
             MsgBox(ex.Message)
         End Try
     End Sub

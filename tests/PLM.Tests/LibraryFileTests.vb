@@ -76,6 +76,13 @@ Public Class LibraryFileTests
         Assert.Equal("Finished Compacting Database!", Answer())
         WaitUntil(Function() Not File.Exists(Path.Combine(Folder, "Library.mdb.temp")))
         Assert.Equal(2L, Scalar("SELECT COUNT(*) FROM tblBooks"))
+
+        ' A damaged library that cannot be compacted stays where it was.
+        File.WriteAllText(Path.Combine(Folder, "Library.mdb"), "damaged")
+        ClickToOpen(main.mnuCompact)
+        Assert.Contains("not a database", Answer())
+        Assert.Equal("damaged", File.ReadAllText(Path.Combine(Folder, "Library.mdb")))
+        Assert.False(File.Exists(Path.Combine(Folder, "Library.mdb.temp")))
     End Sub
 
     <Fact>
