@@ -6,7 +6,7 @@ Public Class Bulk
     End Sub
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
-        bgwBulk.RunWorkerAsync()
+        bgwBulk.RunWorkerAsync(txtISBNs.Text)
     End Sub
 
     ''' <summary>
@@ -17,7 +17,7 @@ Public Class Bulk
         Try
             ' Lines typed with Enter come back joined by vbLf alone under Mono, so any vbCr is
             ' dropped and the text split on vbLf.
-            Dim ISBNs() As Object = Split(Replace(txtISBNs.Text, vbCr, ""), vbLf)
+            Dim ISBNs() As Object = Split(Replace(e.Argument, vbCr, ""), vbLf)
 
             Dim i As Integer
 
@@ -43,51 +43,52 @@ Public Class Bulk
 
             xmlDoc = Nothing
 
-            Dim BookInfo As ISBN = New ISBN
-
 
             Dim StrProvider As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source='" & DB & "';User Id=admin;Password=;"
 
-            Dim objConnection As New OleDb.OleDbConnection(StrProvider)
-            objConnection.Open()
+            Using objConnection As New OleDb.OleDbConnection(StrProvider)
+                objConnection.Open()
 
-            Dim openDB As String
+                Dim openDB As String
 
-            For i = 0 To ISBNs.Length - 1
-                BookInfo.ISBN = ISBNs(i).ToString
-                BookInfo.GetInfo()
-                Dim strTitle As String = BookInfo.Title
-                Dim strAuthor As String = BookInfo.Author
-                Dim strPublisher As String = BookInfo.Publisher
-                ' OLE DB placeholders are positional, so the AddWithValue calls must stay in
-                ' column order; their names are not used. eBook, Description, Copies and Status
-                ' get fixed values.
-                openDB = "INSERT INTO tblBooks(ISBN,Title,Author,eBook,Cost,Publisher,Pages,Binding,Description,Copies,Status) VALUES (?,?,?,'Browse',?,?,?,?,'You must use the ISBN button to retrieve the cover image, year, and description.','1','Not Read')"
+                For i = 0 To ISBNs.Length - 1
+                    ' A new one for each line, so that no field is left from the line before.
+                    Dim BookInfo As ISBN = New ISBN
+                    BookInfo.ISBN = ISBNs(i).ToString
+                    BookInfo.GetInfo()
+                    Dim strTitle As String = BookInfo.Title
+                    Dim strAuthor As String = BookInfo.Author
+                    Dim strPublisher As String = BookInfo.Publisher
+                    ' OLE DB placeholders are positional, so the AddWithValue calls must stay in
+                    ' column order; their names are not used. eBook, Description, Copies and Status
+                    ' get fixed values.
+                    openDB = "INSERT INTO tblBooks(ISBN,Title,Author,eBook,Cost,Publisher,Pages,Binding,Description,Copies,Status) VALUES (?,?,?,'Browse',?,?,?,?,'You must use the ISBN button to retrieve the cover image, year, and description.','1','Not Read')"
 
-                Dim objCommand As New OleDb.OleDbCommand(openDB, objConnection)
-                ' Stores the line as typed with dashes and spaces removed, not the ISBN-10 that
-                ' GetInfo may have converted it to for the lookup.
-                objCommand.Parameters.AddWithValue("ISBN", ISBNs(i).ToString)
-                ' Null fields are sent as empty strings so that no parameter is left without a
-                ' value.
-                objCommand.Parameters.AddWithValue("Title", If(strTitle, ""))
-                objCommand.Parameters.AddWithValue("Author", If(strAuthor, ""))
-                objCommand.Parameters.AddWithValue("Cost", If(BookInfo.Price, ""))
-                objCommand.Parameters.AddWithValue("Publisher", If(strPublisher, ""))
-                objCommand.Parameters.AddWithValue("Pages", If(BookInfo.Pages, ""))
-                objCommand.Parameters.AddWithValue("Binding", If(BookInfo.Binding, ""))
-                objCommand.ExecuteNonQuery()
+                    Dim objCommand As New OleDb.OleDbCommand(openDB, objConnection)
+                    ' Stores the line as typed with dashes and spaces removed, not the ISBN-10 that
+                    ' GetInfo may have converted it to for the lookup.
+                    objCommand.Parameters.AddWithValue("ISBN", ISBNs(i).ToString)
+                    ' Null fields are sent as empty strings so that no parameter is left without a
+                    ' value.
+                    objCommand.Parameters.AddWithValue("Title", If(strTitle, ""))
+                    objCommand.Parameters.AddWithValue("Author", If(strAuthor, ""))
+                    objCommand.Parameters.AddWithValue("Cost", If(BookInfo.Price, ""))
+                    objCommand.Parameters.AddWithValue("Publisher", If(strPublisher, ""))
+                    objCommand.Parameters.AddWithValue("Pages", If(BookInfo.Pages, ""))
+                    objCommand.Parameters.AddWithValue("Binding", If(BookInfo.Binding, ""))
+                    objCommand.ExecuteNonQuery()
 
-                lblProgress.Text = "Progress: " & i + 1 & "/" & ISBNs.Length
-            Next
+                    Me.Invoke(New MethodInvoker(Sub() lblProgress.Text = "Progress: " & i + 1 & "/" & ISBNs.Length))
+                Next
+            End Using
 
             bgwBulk.Dispose()
-            Me.Close()
+            Me.Invoke(New MethodInvoker(AddressOf Close))
 
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Me.Close()
+            Me.Invoke(New MethodInvoker(AddressOf Close))
         End Try
     End Sub
 End Class

@@ -68,6 +68,7 @@ Public Class ISBN
             ' Load the response stream into an Xml document object
             Dim xdoc As XmlDocument = New XmlDocument()
             xdoc.Load(xhtmlResponse.GetResponseStream())
+            xhtmlResponse.Close()
 
             'Define Variables
             Dim nlXMLTitle, nlXMLAuthor, nlXMLPublisher, nlXMLDesc, nlXMLBinding, nlXMLPrice, nlXMLPages, nlXMLDate, nlXMLList As XmlNodeList

@@ -141,10 +141,14 @@ Public Class IsbnTests
         ' The run ends just after its message box closes.
         WaitUntil(Function() Not bulk.bgwBulk.IsBusy)
 
-        Run(Sub() bulk.txtISBNs.Text = "0306406152" & vbLf & "1-904123-77-5" & vbLf & "1904123783")
+        ' The last line is not listed, so its lookup fails, and its book gets no field of the line
+        ' before.
+        Run(Sub() bulk.txtISBNs.Text = "0306406152" & vbLf & "1-904123-77-5" & vbLf & "1904123783" & vbLf & "0000000000")
         Press(bulk.btnStart)
-        WaitUntil(Function() bulk.IsDisposed AndAlso main.lblCount.Text = "Books: 3")
-        Assert.Equal("Progress: 3/3", Run(Function() bulk.lblProgress.Text))
+        Assert.Equal("Failure to connect.", Answer())
+        WaitUntil(Function() bulk.IsDisposed AndAlso main.lblCount.Text = "Books: 4")
+        Assert.Equal("Progress: 4/4", Run(Function() bulk.lblProgress.Text))
+        Assert.Equal("", Scalar("SELECT Title || Author || Publisher || Cost FROM tblBooks WHERE ISBN = '0000000000'"))
         Assert.Equal("Greenway Books|12.99|208|Paperback", Scalar("SELECT Publisher || '|' || Cost || '|' || Pages || '|' || Binding FROM tblBooks WHERE ISBN = '1904123775' AND Title = 'A Field Guide to Garden Birds' AND Author = 'Thomas Reed, Anna Lindqvist'"))
         Assert.Equal("Ships of the Northern Coast", Run(Function() main.dgvMain.Rows(0).Cells("Title").Value))
         Assert.Equal("The Quiet Orchard", Run(Function() main.dgvMain.Rows(2).Cells("Title").Value))
