@@ -573,7 +573,7 @@ Public Class Main
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDelete.Click
-        bs.RemoveCurrent()
+        If bs.Current IsNot Nothing Then bs.RemoveCurrent()
         UpdateDB(strDBLoc)
     End Sub
 
@@ -1293,7 +1293,8 @@ Public Class Main
         ' bs.Filter to "". It must run before the search filter below, or it would wipe the search
         ' filter out.
         cboFilterCat.Text = "--- Filter Off ---"
-        Dim strSearch As String = txtSearch.Text.Replace("'", "''")
+        ' A bracket, * or % typed is put in brackets, so that it matches itself.
+        Dim strSearch As String = txtSearch.Text.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
         bs.Position = 0 ' As in cboFilter_SelectedIndexChanged.
         ' With % on both sides the text may match anywhere in either field, so "ann" finds
         ' "Joanna". An empty box gives '%%', which matches every row, because Title and Author are

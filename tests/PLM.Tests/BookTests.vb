@@ -46,6 +46,8 @@ Public Class BookTests
     <Fact>
     Public Sub SaveWritesAnEditCancelDropsANewBookDeleteRemovesOne()
         Dim main As PLM.Main = FirstStart()
+        ' Delete with no book does nothing.
+        Click(main.picDelete)
         AddBook(main, "Dune", "Frank Herbert")
         AddBook(main, "Emma", "Jane Austen")
         Run(Sub() main.cboPublisher.Text = "Penguin")

@@ -84,16 +84,22 @@ Public Class ListTests
         AddBook(main, "Dune", "Frank Herbert")
         AddBook(main, "Emma", "Jane Austen")
         AddBook(main, "At Swim-Two-Birds", "Flann O'Brien")
+        AddBook(main, "M*A*S*H", "Richard Hooker")
 
         Run(Sub() main.txtSearch.Text = "dun")
         Assert.Equal({"Dune"}, Titles(main))
         Run(Sub() main.txtSearch.Text = "o'b")
         Assert.Equal({"At Swim-Two-Birds"}, Titles(main))
         Assert.Equal("Books: 1", Run(Function() main.lblCount.Text))
+        ' Typed wildcards and brackets match themselves.
+        Run(Sub() main.txtSearch.Text = "*a*s")
+        Assert.Equal({"M*A*S*H"}, Titles(main))
+        Run(Sub() main.txtSearch.Text = "[")
+        Assert.Equal("Books: 0", Run(Function() main.lblCount.Text))
 
         Click(main.btnClear)
         Assert.Equal("", Run(Function() main.txtSearch.Text))
-        Assert.Equal("Books: 3", Run(Function() main.lblCount.Text))
+        Assert.Equal("Books: 4", Run(Function() main.lblCount.Text))
     End Sub
 
     <Fact>
