@@ -26,8 +26,8 @@ Public Class Main
         ' Started before the rest of the load, so the trial check runs alongside it.
         bgTrial.RunWorkerAsync()
         Try
-            ' The lookup and trial workers read and write controls from their own threads. Without
-            ' this, doing so throws under a debugger.
+            ' The lookup and Bulk workers reach the controls only through Invoke, and the trial
+            ' worker shows its boxes from its own thread.
             Control.CheckForIllegalCrossThreadCalls = False
             Dim settings As New SettingsFile
             ' settings.xml is looked up in strStartupPath, where SettingsFile writes it. When it is
@@ -383,13 +383,22 @@ Public Class Main
     ''' <remarks></remarks>
     Private Sub bgw_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw.DoWork
         Try
-            Dim strISBN As String = txtISBN.Text
+            ' The ISBN, the book and whether it shows a cover are read on the window's thread as the
+            ' lookup starts, so that moving to another book meanwhile changes none of them.
+            Dim strISBN As String = Nothing
+            Dim book As DataRowView = Nothing
+            Dim noCover As Boolean
+            Me.Invoke(New MethodInvoker(Sub()
+                strISBN = txtISBN.Text
+                book = bs.Current
+                noCover = picCover.Image Is Nothing
+            End Sub))
             Dim data As New ISBN
             data.ISBN = strISBN
             data.GetInfo()
             ' A cover is downloaded only when the current book has none, so an image the user
             ' chose is kept.
-            If picCover.Image Is Nothing Then
+            If noCover Then
                 If data.Image <> "" Then
                     Dim c As New Net.WebClient
                     ' The image goes through cover.gif in the startup folder, which each lookup
@@ -400,7 +409,7 @@ Public Class Main
                     Me.Invoke(New MethodInvoker(Sub()
                         ' Needs a current row. Without one this throws, and the Catch shows the
                         ' message that suggests clicking Add first.
-                        Dim drv As DataRowView = bs.Current
+                        Dim drv As DataRowView = book
                         Dim dr As Books.tblBooksRow = drv.Row
                         dr.Cover = My.Computer.FileSystem.ReadAllBytes(strStartupPath & "\cover.gif")
                         ' ResetBindings, as ResetCurrentItem does not redraw the controls on every host.
@@ -409,6 +418,8 @@ Public Class Main
                 End If
             End If
             Me.Invoke(New MethodInvoker(Sub()
+                ' Back to the book looked up, as the fields below show the current book.
+                bs.Position = bs.IndexOf(book)
                 txtISBN.Text = strISBN
                 ' Title and Author are only filled when empty, since they form the key; the other
                 ' fields below are always overwritten.

@@ -1,5 +1,6 @@
 Imports System.Net
 Imports System.Net.Sockets
+Imports System.Threading
 
 ''' <summary>
 ''' Starts the ISBN look-up stand-in (IsbnServer.exe, beside the tests) once on a free loopback
@@ -30,6 +31,13 @@ Public Class IsbnServer
         info.RedirectStandardOutput = True
         server = Process.Start(info)
         server.StandardOutput.ReadLine()
+    End Sub
+
+    ''' <summary>
+    ''' Pauses (STOP) or resumes (CONT) the stand-in, as a slow network would.
+    ''' </summary>
+    Public Shared Sub Signal(ByVal name As String)
+        Process.Start(New ProcessStartInfo("kill", "-" & name & " " & server.Id) With {.UseShellExecute = False}).WaitForExit()
     End Sub
 
     Public Shared Sub [Stop]()
@@ -89,6 +97,24 @@ Public Class IsbnTests
         Fetch(main, "1904123775")
         Click(main.picAdd)
         Assert.Equal(File.ReadAllBytes(Path.Combine(Folder, "blank.gif")), Scalar("SELECT Cover FROM tblBooks WHERE ISBN = '1904123775'"))
+    End Sub
+
+    <Fact>
+    Public Sub MovingToAnotherBookDuringALookUpLeavesTheResultsToTheBookLookedUp()
+        Dim main As PLM.Main = FirstStart()
+        AddBook(main, "Dune", "Frank Herbert")
+        AddBook(main, "Emma", "Jane Austen")
+        Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(0).Cells("Title"))
+        Run(Sub() main.txtISBN.Text = "0306406152")
+        IsbnServer.Signal("STOP")
+        Click(main.picISBN)
+        Thread.Sleep(1000)
+        Run(Sub() main.dgvMain.CurrentCell = main.dgvMain.Rows(1).Cells("Title"))
+        IsbnServer.Signal("CONT")
+        WaitUntil(Function() Not main.lblWait.Visible)
+        Click(main.picSave)
+        Assert.Equal("0306406152|Harbour Press|188", Scalar("SELECT ISBN || '|' || Publisher || '|' || length(Cover) FROM tblBooks WHERE Title = 'Dune'"))
+        Assert.Equal(0L, Scalar("SELECT COUNT(ISBN) + COUNT(Publisher) + COUNT(Cover) FROM tblBooks WHERE Title = 'Emma'"))
     End Sub
 
     <Fact>
