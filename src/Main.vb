@@ -396,6 +396,9 @@ Public Class Main
             Dim data As New ISBN
             data.ISBN = strISBN
             data.GetInfo()
+            ' A lookup that failed has shown its message and found nothing, so the book's fields are
+            ' left as they are.
+            If data.Title Is Nothing Then Exit Sub
             ' A cover is downloaded only when the current book has none, so an image the user
             ' chose is kept.
             If noCover Then

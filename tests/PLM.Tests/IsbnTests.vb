@@ -134,10 +134,11 @@ Public Class IsbnTests
         Assert.Equal("Please enter an ISBN number.", Answer())
 
         Run(Sub() main.txtISBN.Text = "0000000000")
+        Run(Sub() main.txtDescription.Text = "Notes")
         ClickToOpen(main.picISBN)
         Assert.Equal("Failure to connect.", Answer())
         WaitUntil(Function() Not main.lblWait.Visible)
-        Assert.Equal("", Run(Function() main.txtTitle.Text & main.txtAuthor.Text & main.cboPublisher.Text & main.txtYear.Text & main.txtDescription.Text & main.cboBinding.Text))
+        Assert.Equal("Notes", Run(Function() main.txtTitle.Text & main.txtAuthor.Text & main.cboPublisher.Text & main.txtYear.Text & main.txtDescription.Text & main.cboBinding.Text))
         Assert.Equal(0D, Run(Function() main.nudPages.Value + main.nudCost.Value))
         Assert.Null(Run(Function() main.picCover.Image))
 
