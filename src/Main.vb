@@ -933,6 +933,7 @@ Public Class Main
             strDBLoc = ofdOpen.FileName
             SaveSettings()
             FillDS(strDBLoc)
+            BookCount()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -949,6 +950,7 @@ Public Class Main
             CreateDB(strDBLoc)
             FillDS(strDBLoc)
             SaveSettings()
+            BookCount()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
