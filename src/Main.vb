@@ -1274,7 +1274,7 @@ Public Class Main
     Private Sub mnuOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOptions.Click
         Dim frmOpt As New frmOptions
         frmOpt.ShowDialog()
-
+        frmOpt.Dispose()
     End Sub
 
 #End Region
