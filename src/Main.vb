@@ -248,10 +248,10 @@ Public Class Main
     ''' <param name="strDBLoc">Path of the database that you are converting.</param>
     ''' <remarks></remarks>
     Private Sub ConvertDB(ByVal strDBLoc)
+        Dim con As New Connection
         Try
             Dim strConnect As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDBLoc
             Dim cat As New Catalog
-            Dim con As New Connection
             con.Open(strConnect)
 
             ' Each ALTER fails if its column already exists, and the first failure jumps to the
@@ -278,6 +278,8 @@ Public Class Main
             con = Nothing
             cat = Nothing
         Catch ex As Exception
+            ' An open connection (State 1, adStateOpen) is closed, so the file is not left open.
+            If con.State = 1 Then con.Close()
             MsgBox("Could not convert database. The database may have already been converted.")
             Exit Sub
         End Try

@@ -14,6 +14,13 @@ Namespace ADODB
             JetFile.Execute(Sqlite, CommandText)
         End Sub
 
+        ' 1 (adStateOpen) while open, 0 (adStateClosed) before Open and after Close.
+        Public ReadOnly Property State() As Integer
+            Get
+                Return If(Sqlite Is Nothing, 0, 1)
+            End Get
+        End Property
+
         Public Sub Close()
             Sqlite.Dispose()
             Sqlite = Nothing
