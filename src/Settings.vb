@@ -63,8 +63,9 @@ Public Class SettingsFile
         LoadPublishers()
         LoadLocation()
 
-        ' The three loaders above append to cboFilter without clearing it, and this clears it
-        ' again, so cboFilter is always empty when this returns.
+        ' The three loaders above also append to cboFilter, which would mix their lists in one
+        ' combo. It is emptied here: cboFilter stays hidden until a filter category is chosen,
+        ' and cboFilterCat_SelectedIndexChanged then fills it with that category's list alone.
         Main.cboFilter.Items.Clear()
         xmlDocument = Nothing
         Return strTemp
