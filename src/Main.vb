@@ -414,8 +414,7 @@ Public Class Main
                     Me.Invoke(New MethodInvoker(Sub()
                         ' Needs a current row. Without one this throws, and the Catch shows the
                         ' message that suggests clicking Add first.
-                        Dim drv As DataRowView = book
-                        Dim dr As Books.tblBooksRow = drv.Row
+                        Dim dr As Books.tblBooksRow = book.Row
                         dr.Cover = My.Computer.FileSystem.ReadAllBytes(strStartupPath & "\cover.gif")
                         ' ResetBindings, as ResetCurrentItem does not redraw the controls on every host.
                         bs.ResetBindings(False)
