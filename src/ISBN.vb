@@ -46,7 +46,7 @@ Public Class ISBN
         Try
             ' Values longer than 11 characters are treated as ISBN-13 and replaced by their
             ' ISBN-10, so the ISBN property changes after this call.
-            If Me.m_ISBN.ToString.Length > 11 Then
+            If Me.m_ISBN.Length > 11 Then
                 Me.m_ISBN = ConvertISBN()
             End If
             Dim helper As SignedRequestHelper = New SignedRequestHelper(MY_AWS_ACCESS_KEY_ID, MY_AWS_SECRET_KEY, DESTINATION)
@@ -109,7 +109,7 @@ Public Class ISBN
                 Me.m_Binding = nlXMLBinding(0).InnerText
             End If
             If nlXMLPages.Count > 0 Then
-                Me.m_Pages = nlXMLPages(0).InnerText.ToString
+                Me.m_Pages = nlXMLPages(0).InnerText
             End If
             If nlXMLDate.Count > 0 Then
                 ' Keeps the first four characters, so "2004-05-01" becomes "2004". A date shorter
