@@ -1231,7 +1231,7 @@ Public Class Main
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub mnuStatistics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStatistics.Click
-        Dim frmStat As New Form
+        Dim frmStat As Form
         ' My.Forms hands back its default instance and makes a new one after Dispose, so each
         ' opening starts fresh.
         frmStat = My.Forms.Stats
@@ -1257,7 +1257,7 @@ Public Class Main
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub mnuAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
-        Dim frmAbout As New Form
+        Dim frmAbout As Form
         frmAbout = My.Forms.About
         frmAbout.ShowDialog()
         frmAbout.Dispose()
@@ -1378,7 +1378,7 @@ Public Class Main
     End Sub
 
     Private Sub mnuBulk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBulk.Click
-        Dim frm As New Form
+        Dim frm As Form
         frm = My.Forms.Bulk
         frm.ShowDialog()
         frm.Dispose()
